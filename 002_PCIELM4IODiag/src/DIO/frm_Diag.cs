@@ -1723,7 +1723,7 @@ namespace DIO
 
 			if (optAIHex.Checked)
 			{
- 				List1.Items.Add("000"+"  " +"&H"+Convert.ToString(lBuf[0]));
+ 				List1.Items.Add("000"+"  " +"&H"+Convert.ToString(lBuf[0], 16));
 
 				tbxAutoZeroVal.Text =Convert.ToString(lBuf[0], 16);
 
@@ -1739,7 +1739,7 @@ namespace DIO
 			
 				if (optAIHex.Checked)
 				{
-					List1.Items.Add(string.Format("{0:000}",i) +"  "  +"&H"+Convert.ToString(lBuf[i]));	
+					List1.Items.Add(string.Format("{0:000}",i) +"  "  +"&H"+Convert.ToString(lBuf[i], 16));	
 				}
 				else
 				{

@@ -68,9 +68,9 @@ Public Class frm_Diag
             cbxBoardNo.Items.Add(Str(i) & " " & System.Text.Encoding.ASCII.GetString(sModelName))
         Next
 		'-----------add receive
-		mpbo = ControlArrayUtils.getControlArray(gbxIO, "cbOut", "")
-		mpbi = ControlArrayUtils.getControlArray(gbxIO, "pbIn", "")
-		YScale = ControlArrayUtils.getControlArray(frmAI, "YScale", "")
+		mpbo = ControlArrayUtils.getControlArray(gbxIO, "cbOut", "").ToArray(GetType(CheckBox))
+		mpbi = ControlArrayUtils.getControlArray(gbxIO, "pbIn", "").ToArray(GetType(PictureBox))
+		YScale = ControlArrayUtils.getControlArray(frmAI, "YScale", "").ToArray(GetType(TextBox))
 		For i = 1 To 16
 			mpbi(i).Image = My.Resources.gray
 			mpbi(i).Enabled = False

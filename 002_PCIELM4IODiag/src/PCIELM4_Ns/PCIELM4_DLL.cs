@@ -140,6 +140,11 @@ namespace PCIELM4_Ns
         public const UInt16 PCIELM4_SetScanConfigErr = 61;
         public const UInt16 PCIELM4_GetMMIOMapStatus = 62;
 
+        public enum ERROR_CODE : ushort
+        {
+            NoError = PCIELM4_NoErr
+        }
+
         #endregion
 
         //==========================================================================
