@@ -1,5 +1,5 @@
 # Builds the native stand-ins in stubs/ and the programs, runs all tests, and starts each program.
-# The programs and tests need an X display: run headless under `xvfb-run -a make ...`.
+# The programs and tests need an X display: run headless under xvfb-run, as the README shows.
 export LD_LIBRARY_PATH := $(CURDIR)/stubs/bin$(if $(LD_LIBRARY_PATH),:$(LD_LIBRARY_PATH))
 SHELL := /bin/bash
 .SHELLFLAGS := -o pipefail -c

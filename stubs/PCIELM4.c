@@ -241,7 +241,6 @@ uint16_t PCIELM4_SaveAIAutoZeroVal(uint16_t board, uint16_t ch, uint32_t rate, u
     uint16_t err = check(board);
     if (err) return err;
     if (ch >= AI_CHANNELS) return InvalidChannelNumber;
-    if (code > 0xFFFFFF) return InvalidValue;
     boards[board].autozero[ch] = code > CODE_MAX ? (int32_t)code - 0x1000000 : (int32_t)code;
     return NoErr;
 }

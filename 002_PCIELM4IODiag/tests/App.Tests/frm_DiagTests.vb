@@ -174,7 +174,7 @@ Public Class frm_DiagTests
     <Fact>
     Public Sub AITriggerOfNoSamplesShowsThePollingError()
         Control(Of TextBox)("tbxDataNum").Text = "0"
-        Assert.StartsWith("AD Polling Error", Assert.Single(Messages(Sub() Control(Of Button)("cmdAITrigger").PerformClick())))
+        Assert.StartsWith("AD Polling Error", Assert.Single(Click(form, "cmdAITrigger")))
         Assert.True(Control(Of Button)("cmdAITrigger").Enabled)
     End Sub
 
