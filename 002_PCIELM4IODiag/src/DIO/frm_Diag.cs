@@ -1242,6 +1242,7 @@ namespace DIO
 			
 			wBoardNo=(ushort)cbxBoardNo.SelectedIndex ;
 			this.Text=cbxBoardNo.Text +" Motor Card Diag[ID:"+Convert.ToString(sCardInfo[wBoardNo].CardID)+"]" ;
+			cbxAICh.Items.Clear();
 
 			if (sCardInfo[wBoardNo].wAIChannels >0)
 			{
@@ -1262,12 +1263,12 @@ namespace DIO
 				cbxAICfgCode.SelectedIndex=1;
 			}
 
-            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(0, 0, 0, 3);
+            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3);
 			if (wRtn!= (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
 				MessageBox.Show("Config AO0 Error Error Code:"+Convert.ToString(wRtn));
 			}
-			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(0,1,0,3);
+			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo,1,0,3);
 			if (wRtn!= (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
 				MessageBox.Show("Config AO1 Error Error Code:"+Convert.ToString(wRtn));

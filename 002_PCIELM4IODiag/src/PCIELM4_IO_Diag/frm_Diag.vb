@@ -123,10 +123,12 @@ Public Class frm_Diag
 	End Sub
 
 	Private Sub cbxBoardNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxBoardNo.SelectedIndexChanged
+        wBoardNo = cbxBoardNo.SelectedIndex
         sSelDevInfo = sDevInfo(cbxBoardNo.SelectedIndex)
         sSelCardInfo = sCardInfo(cbxBoardNo.SelectedIndex)
 
         Me.Text = cbxBoardNo.Text & " Motor Card Diag[ID:" & sSelCardInfo.CardID & "]"
+        cbxAICh.Items.Clear()
         If sSelCardInfo.wAIChannels <> 0 Then
             For i As UShort = 0 To sSelCardInfo.wAIChannels - 1
                 ' Channels 0 to 3 are load-cell inputs and use the mV path elsewhere.
@@ -143,11 +145,11 @@ Public Class frm_Diag
             cbxAICfgCode.SelectedIndex = 1
         End If
 
-        wRtn = PCIELM4.PCIELM4_ConfigAO(0, 0, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3)
         If wRtn <> 0 Then
             MsgBox("Config AO0 Error Error Code:0x" & Hex(wRtn))
         End If
-        wRtn = PCIELM4.PCIELM4_ConfigAO(0, 1, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, 3)
         If wRtn <> 0 Then
             MsgBox("Config AO1 Error Error Code:0x" & Hex(wRtn))
         End If
@@ -296,7 +298,7 @@ Public Class frm_Diag
 
 	Private Sub cmdAOCH1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAOCH1.Click
 
-        wRtn = PCIELM4.PCIELM4_ConfigAO(0, 1, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, 3)
         If wRtn <> 0 Then
             MsgBox("Config AO1 Error Error Code:0x" & Hex(wRtn))
         End If

@@ -65,6 +65,14 @@ Public Class frm_DiagTests
         Assert.Equal("CH4[General]", channels.SelectedItem)
         Assert.Equal(6, Control(Of ComboBox)("cbxAIRate").SelectedIndex)
         Assert.Equal(1, Control(Of ComboBox)("cbxAICfgCode").SelectedIndex)
+        Assert.Equal(8, channels.Items.Count)
+        Control(Of RadioButton)("optSin").Checked = True
+        Assert.Empty(OutputDC(0, "2", hex:=False))
+        Assert.Empty(Click(form, "cmdAOStop"))
+        ' Board 1's AO1 on another range, which the AO1 click sets back.
+        PCIELM4.PCIELM4_ConfigAO(1, 1, 0, 0)
+        Assert.Empty(OutputDC(1, "A000", hex:=True))
+        Assert.Equal("000 02.500", Trigger(5)(0))
     End Sub
 
     <Fact>

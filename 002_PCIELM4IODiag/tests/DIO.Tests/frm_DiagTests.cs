@@ -81,6 +81,14 @@ namespace DIO.Tests
 			Assert.Equal("CH4[General]", channels.SelectedItem);
 			Assert.Equal(6, Control<ComboBox>("cbxAIRate").SelectedIndex);
 			Assert.Equal(1, Control<ComboBox>("cbxAICfgCode").SelectedIndex);
+			Assert.Equal(8, channels.Items.Count);
+			Control<RadioButton>("optSin").Checked = true;
+			Assert.Empty(OutputDC(0, "2", hex: false));
+			Assert.Empty(Click(form, "cmdAOStop"));
+			// Board 1's AO1 on another range, which the AO1 click sets back.
+			PCIELM4.PCIELM4_ConfigAO(1, 1, 0, 0);
+			Assert.Empty(OutputDC(1, "A000", hex: true));
+			Assert.Equal("000  02.500", Trigger(5)[0]);
 		}
 
 		[Fact]
