@@ -48,21 +48,34 @@ Public Class Form1
     ''' DI the box shows "A" whatever board number the driver picked.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActive.Click
-        ' CInt throws InvalidCastException on empty or non-numeric card ID or port text, before
-        ' the driver call that uses it.
         Dim DIValue As Long          'Return the value of Port 0.
+        Dim wCardID, wPortNo As UShort
+        ' The card ID and the port must be whole numbers from 0 to 65535.
+        If Not UShort.TryParse(Me.tbxCardIDA.Text, wCardID) OrElse Not UShort.TryParse(Me.tbxAPort.Text, wPortNo) Then
+            MsgBox("Card ID or Port Error!!")
+            Exit Sub
+        End If
         'Before using API, we neet to call this Funcion Iuxd_GetBoardNoByCardID to get the board ID
         'of the PISO-DA4/8/16U.
-        wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_A, &H800500UI, CInt(Me.tbxCardIDA.Text))
+        wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_A, &H800500UI, wCardID)
 
         If wRtn <> 0 Then
             MsgBox("GetBoardNoByCardID Error!!Error Code:" & wRtn)
+            Exit Sub
         End If
 
         'Write DO for Port 0
-        wRtn = UniDAQ.Ixud_WriteDO(wBoardNo_DA4U_A, CInt(Me.tbxAPort.Text), &HAUI)
+        wRtn = UniDAQ.Ixud_WriteDO(wBoardNo_DA4U_A, wPortNo, &HAUI)
+        If wRtn <> 0 Then
+            MsgBox("WriteDO Error!!Error Code:" & wRtn)
+            Exit Sub
+        End If
         'Read DI for Port 0
-        wRtn = UniDAQ.Ixud_ReadDI(wBoardNo_DA4U_A, CInt(Me.tbxAPort.Text), DIValue)
+        wRtn = UniDAQ.Ixud_ReadDI(wBoardNo_DA4U_A, wPortNo, DIValue)
+        If wRtn <> 0 Then
+            MsgBox("ReadDI Error!!Error Code:" & wRtn)
+            Exit Sub
+        End If
         ' Hex has no prefix or padding, e.g. 10 shows "A".
         tbxAVal.Text = Hex(DIValue)
         ' This is the number the driver looked up, which can differ from the typed card ID.
@@ -73,18 +86,32 @@ Public Class Form1
     ''' </summary>
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim DIValue As Long          'Return the value of Port 0.
+        Dim wCardID, wPortNo As UShort
+        If Not UShort.TryParse(Me.tbxCardIDB.Text, wCardID) OrElse Not UShort.TryParse(Me.tbxBPort.Text, wPortNo) Then
+            MsgBox("Card ID or Port Error!!")
+            Exit Sub
+        End If
         'Before using API, we neet to call this Funcion Iuxd_GetBoardNoByCardID to get the board ID
         'of the PISO-DA4/8/16U.
-        wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_B, &H800500UI, CInt(Me.tbxCardIDB.Text))
+        wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_B, &H800500UI, wCardID)
 
         If wRtn <> 0 Then
             MsgBox("GetBoardNoByCardID Error!!Error Code:" & wRtn)
+            Exit Sub
         End If
 
         'Write DO for Port 0
-        wRtn = UniDAQ.Ixud_WriteDO(wBoardNo_DA4U_B, CInt(Me.tbxBPort.Text), &HBUI)
+        wRtn = UniDAQ.Ixud_WriteDO(wBoardNo_DA4U_B, wPortNo, &HBUI)
+        If wRtn <> 0 Then
+            MsgBox("WriteDO Error!!Error Code:" & wRtn)
+            Exit Sub
+        End If
         'Read DI for Port 0
-        wRtn = UniDAQ.Ixud_ReadDI(wBoardNo_DA4U_B, CInt(Me.tbxBPort.Text), DIValue)
+        wRtn = UniDAQ.Ixud_ReadDI(wBoardNo_DA4U_B, wPortNo, DIValue)
+        If wRtn <> 0 Then
+            MsgBox("ReadDI Error!!Error Code:" & wRtn)
+            Exit Sub
+        End If
         tbxBVal.Text = Hex(DIValue)
         BoardNo2.Text = wBoardNo_DA4U_B
     End Sub

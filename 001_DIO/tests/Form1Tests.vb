@@ -38,9 +38,19 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub UnknownCardIdShowsTheLookUpError()
-        Dim shown = WriteAndRead("tbxCardIDA", "7", "btnActive")
-        Assert.StartsWith("GetBoardNoByCardID Error!!Error Code:", Assert.Single(shown))
+    Public Sub UnknownCardIdShowsTheLookUpErrorAndWritesNothing()
+        For Each card In {("tbxCardIDA", "btnActive", "tbxAVal"), ("tbxCardIDB", "Button1", "tbxBVal")}
+            Dim shown = WriteAndRead(card.Item1, "7", card.Item2)
+            Assert.StartsWith("GetBoardNoByCardID Error!!Error Code:", Assert.Single(shown))
+            Assert.Equal("0", Find(Of TextBox)(form, card.Item3).Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrNonNumericCardIdOrPortShowsAnError()
+        Find(Of TextBox)(form, "tbxAPort").Text = ""
+        Assert.Equal("Card ID or Port Error!!", Assert.Single(WriteAndRead("tbxCardIDA", "1", "btnActive")))
+        Assert.Equal("Card ID or Port Error!!", Assert.Single(WriteAndRead("tbxCardIDB", "x", "Button1")))
     End Sub
 
     <Fact>
