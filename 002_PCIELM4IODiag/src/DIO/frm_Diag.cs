@@ -1329,6 +1329,8 @@ namespace DIO
 			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ReadDI(wBoardNo,ref lPortValue);
 			if (wRtn!= (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
+				// A read error stops the polling, so one message box is shown; STOP and ACTIVE restart it.
+				tmrDI.Enabled=false;
 				MessageBox.Show("Read DI port Error!!!");
 			}
 
@@ -1425,7 +1427,7 @@ namespace DIO
 					int  nStartData = Convert.ToInt32(tbxAOCH0Val.Text ,16);
 					if (nStartData < 0)
 					{
-						nStartData = nStartData + 65535;
+						nStartData = nStartData + 65536;
 					}
 					for (j=0;j<=ndatacount-1;j++)
 					{
@@ -1700,7 +1702,7 @@ namespace DIO
 					}
 					else
 					{
-						fBuf[i] = (double)((float)(fRangeMax-fRangeMin)/2.0)*((double)(lBuf[i]-(double)(16777215))/(double)(8388607));
+						fBuf[i] = (double)((float)(fRangeMax-fRangeMin)/2.0)*((double)(lBuf[i]-(double)(16777216))/(double)(8388607));
 					}
 
 					if (cbxAICh.SelectedIndex < 4)  // load cell
@@ -1717,6 +1719,7 @@ namespace DIO
 			{
 				MessageBox.Show("AD Polling Error|!Error Code:"+Convert.ToString(wRtn));
 				cmdAITrigger.Enabled =true;
+				g.Dispose();
 				return;
 			}
 
@@ -1760,6 +1763,7 @@ namespace DIO
             System.Windows.Forms.Application.DoEvents();
 
 			cmdAITrigger.Enabled =true;
+			g.Dispose();
     
             
 		}

@@ -168,7 +168,11 @@ Public Class frm_Diag
 		Dim dwValue As UInteger
 
 		wRtn = PCIELM4.PCIELM4_ReadDI(wBoardNo, dwValue)
-		If wRtn <> 0 Then MsgBox("Read DI port Error!!!")
+		' A read error stops the polling, so one message box is shown; STOP and ACTIVE restart it.
+		If wRtn <> 0 Then
+			tmrDI.Enabled = False
+			MsgBox("Read DI port Error!!!")
+		End If
 
         For i = 1 To 16
             ' pbIn n shows bit n-1 of the DI word.
@@ -222,9 +226,9 @@ Public Class frm_Diag
             If (optDAhex.Checked = True) Then
                 longValue = Val("&H" & tbxAOCH0Val.Text)
                 ' Val can return a negative number for a hex string with the top bit set. Adding
-                ' 65535 moves it back into the 0 to 65535 range.
+                ' 65536 moves it back into the 0 to 65535 range.
                 If longValue < 0 Then
-                    longValue = longValue + 65535
+                    longValue = longValue + 65536
                 End If
                 For i = 0 To lAoCnt - 1
                     ' The hex amplitude is first mapped to volts over the current AI range, then
@@ -313,8 +317,9 @@ Public Class frm_Diag
 	End Sub
 
 	Private Sub tbxDataNum_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbxDataNum.TextChanged
-		' Val gives 0 for non-numeric text, whereas CInt at load throws.
-		dwDataNum = Val(tbxDataNum.Text)
+		' Val gives 0 for non-numeric text, whereas CInt at load throws. A count above the 1000
+		' samples that fBuf and lBuf hold is not taken, and the last count stays.
+		If Val(tbxDataNum.Text) <= fBuf.Length Then dwDataNum = Val(tbxDataNum.Text)
 	End Sub
 
 	Private Sub cbxAIRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxAIRate.SelectedIndexChanged
@@ -418,12 +423,12 @@ Public Class frm_Diag
             wRtn = PCIELM4.PCIELM4_PollingAIH(wBoardNo, wChannel, wConfig, lAIRate, dwDataNum, lBuf)
 			For i = 0 To dwDataNum - 1
                 ' Raw samples are 24-bit two's complement scaled to the range half-span. At ±5 V,
-                ' &H7FFFFF gives 5.0, &H000000 gives 0, and &H800000 gives (8388608 - 16777215) /
+                ' &H7FFFFF gives 5.0, &H000000 gives 0, and &H800000 gives (8388608 - 16777216) /
                 ' 8388607 * 5 = -5.0.
                 If (lBuf(i) >= 0) And (lBuf(i) < 2 ^ 23) Then
                     fBuf(i) = (fRangeMax - fRangeMin) / 2 * (lBuf(i) / (2 ^ 23 - 1))
                 Else
-                    fBuf(i) = (fRangeMax - fRangeMin) / 2 * ((lBuf(i) - (2 ^ 24 - 1)) / (2 ^ 23 - 1))
+                    fBuf(i) = (fRangeMax - fRangeMin) / 2 * ((lBuf(i) - 2 ^ 24) / (2 ^ 23 - 1))
                 End If
                 ' Load-cell hex values are divided by 1000 here and multiplied by iGain (1000)
                 ' below, so the listing ends in the same units as the range, for example 0.2273 *
@@ -439,6 +444,7 @@ Public Class frm_Diag
         If wRtn <> 0 Then ' Error
             MsgBox("AD Polling Error|!Error Code:" & Str(wRtn))
             cmdAITrigger.Enabled = True
+            g.Dispose()
             Exit Sub
         End If
 
@@ -469,6 +475,7 @@ Public Class frm_Diag
 		System.Windows.Forms.Application.DoEvents()
 
 		cmdAITrigger.Enabled = True
+		g.Dispose()
 	End Sub
 	Private Sub PlotData(ByVal g As Graphics)
 		Dim iScale_y, iScale_x As Single
@@ -533,6 +540,7 @@ Public Class frm_Diag
 		pbxDisplay.Refresh()
 		g.DrawLines(myBrushRed, trapez) 'Data
 		myBrushRed.Dispose()
+		AxisPen.Dispose()
 	End Sub
 
 	Private Sub chkAutoZeroEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAutoZeroEnable.CheckedChanged

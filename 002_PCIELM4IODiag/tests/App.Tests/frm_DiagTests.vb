@@ -176,6 +176,8 @@ Public Class frm_DiagTests
         Assert.Equal(10, Trigger(5).Length)
         Assert.Equal("000 &H266666", Trigger(5, hex:=True)(0))
         Assert.Equal("009 100.000", Trigger(0)(9))
+        Control(Of TextBox)("tbxDataNum").Text = "1001"
+        Assert.Equal(10, Trigger(5, hex:=True).Length)
         Assert.True(Control(Of Button)("cmdAITrigger").Enabled)
     End Sub
 
