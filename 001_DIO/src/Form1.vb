@@ -36,7 +36,7 @@ Public Class Form1
     End Sub
 
     'Close Driver
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         wRtn = UniDAQ.Ixud_DriverClose()
         Me.Close()
     End Sub
@@ -47,7 +47,7 @@ Public Class Form1
     ''' Card A writes 0xA to the entered port and then reads the same port, so with TTL DO wired to
     ''' DI the box shows "A" whatever board number the driver picked.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActive.Click
+    Private Sub btnActive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActive.Click
         Dim DIValue As Long          'Return the value of Port 0.
         Dim wCardID, wPortNo As UShort
         ' The card ID and the port must be whole numbers from 0 to 65535.
@@ -55,7 +55,7 @@ Public Class Form1
             MsgBox("Card ID or Port Error!!")
             Exit Sub
         End If
-        'Before using API, we neet to call this Funcion Iuxd_GetBoardNoByCardID to get the board ID
+        'Before using API, we need to call this function Ixud_GetBoardNoByCardID to get the board ID
         'of the PISO-DA4/8/16U.
         wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_A, &H800500UI, wCardID)
 
@@ -84,14 +84,14 @@ Public Class Form1
     ''' <summary>
     ''' Same steps for card B with 0xB, expected reading "B".
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim DIValue As Long          'Return the value of Port 0.
         Dim wCardID, wPortNo As UShort
         If Not UShort.TryParse(Me.tbxCardIDB.Text, wCardID) OrElse Not UShort.TryParse(Me.tbxBPort.Text, wPortNo) Then
             MsgBox("Card ID or Port Error!!")
             Exit Sub
         End If
-        'Before using API, we neet to call this Funcion Iuxd_GetBoardNoByCardID to get the board ID
+        'Before using API, we need to call this function Ixud_GetBoardNoByCardID to get the board ID
         'of the PISO-DA4/8/16U.
         wRtn = UniDAQ.Ixud_GetBoardNoByCardID(wBoardNo_DA4U_B, &H800500UI, wCardID)
 
