@@ -23,7 +23,7 @@ typedef struct {
     uint32_t dwSize, dwModelNo;
     uint8_t CardID, wSingleEnded;
     uint16_t wReserved, wAIChannels, wAOChannels, wDIPorts, wDOPorts, wDIOPorts, wDIOPortWidth,
-        wCounterChannels, wMomorySize;
+        wCounterChannels, wMemorySize;
     uint32_t dwReserved[6];
 } CARD_INFO;
 

@@ -205,7 +205,7 @@ namespace PCIELM4_Ns
             /// <summary>
             /// Amount of on-board memory in kB
             /// </summary>
-            public UInt16 wMomorySize;
+            public UInt16 wMemorySize;
 
             public UInt32 dwReserved10;
             public UInt32 dwReserved11;
@@ -225,7 +225,7 @@ namespace PCIELM4_Ns
             /// <summary>
             /// Size of this structure
             /// </summary>
-            public UInt32 AdwSize;
+            public UInt32 dwSize;
             /// <summary>
             /// Vendor ID
             /// </summary>
@@ -317,7 +317,7 @@ namespace PCIELM4_Ns
         /// Get general function information of a PCIe card specified by wBoardNo
         /// </summary>
         [DllImport("PCIELM4.dll")]
-        public static extern ushort PCIELM4_GetCardInfo(UInt16 wBoardNo, ref PCIELM4_DEVICE_INFO sDevInfo, ref PCIELM4_CARD_INFO sCardInfo, [MarshalAs(UnmanagedType.LPArray)] byte[] szModelNmae);
+        public static extern ushort PCIELM4_GetCardInfo(UInt16 wBoardNo, ref PCIELM4_DEVICE_INFO sDevInfo, ref PCIELM4_CARD_INFO sCardInfo, [MarshalAs(UnmanagedType.LPArray)] byte[] szModelName);
 
         //==========================================================================
         //API For DO
@@ -357,7 +357,7 @@ namespace PCIELM4_Ns
         /// start all AO channels to generate arbitrary analog output
         /// </summary>
         [DllImport("PCIELM4.dll")]
-        public static extern ushort PCIELM4_StartAOVoltageALL(UInt16 wBoardNo, float fSamplingRate, UInt32 dwDataCount, UInt32 dwCyclyNum,
+        public static extern ushort PCIELM4_StartAOVoltageALL(UInt16 wBoardNo, float fSamplingRate, UInt32 dwDataCount, UInt32 dwCycleNum,
                                                             float[] fValueCH0,float[] fValueCH1);
 
 
@@ -365,7 +365,7 @@ namespace PCIELM4_Ns
         /// start all AO channels to generate arbitrary analog output, data here is hex output code
         /// </summary>
         [DllImport("PCIELM4.dll")]
-        public static extern ushort PCIELM4_StartAOVoltageALLH(UInt16 wBoardNo, float fSamplingRate, UInt32 dwDataCount, UInt32 dwCyclyNum,
+        public static extern ushort PCIELM4_StartAOVoltageALLH(UInt16 wBoardNo, float fSamplingRate, UInt32 dwDataCount, UInt32 dwCycleNum,
                                                              UInt32[] dwValueCH0,UInt32[] dwValueCH1);
 
         [DllImport("PCIELM4.dll")]
