@@ -39,8 +39,8 @@ Public Class frm_Diag
     ''' <summary>
     ''' These arrays hold at most 33 boards, indexed 0 to 32.
     ''' </summary>
-    Friend sCardInfo(32) As PCIELM4.PCIELM4_CARD_INFO
-    Friend sDevInfo(32) As PCIELM4.PCIELM4_DEVICE_INFO
+    Friend sCardInfo(PCIELM4.MAX_BOARD_NUMBER) As PCIELM4.PCIELM4_CARD_INFO
+    Friend sDevInfo(PCIELM4.MAX_BOARD_NUMBER) As PCIELM4.PCIELM4_DEVICE_INFO
     Dim sSelDevInfo As PCIELM4.PCIELM4_DEVICE_INFO
     Dim sSelCardInfo As PCIELM4.PCIELM4_CARD_INFO
 
@@ -51,7 +51,7 @@ Public Class frm_Diag
 		InitializeComponent()
 	End Sub
 
-	Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frm_Diag_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Dim i As Short
 		dwDataNum = CInt(tbxDataNum.Text)
         wRtn = PCIELM4.PCIELM4_DriverInit(wTotalBoards)
@@ -145,11 +145,11 @@ Public Class frm_Diag
             cbxAICfgCode.SelectedIndex = 1
         End If
 
-        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 0, 0, PCIELM4.PCIELM4_AO_BI_10V)
         If wRtn <> 0 Then
             MsgBox("Config AO0 Error Error Code:0x" & Hex(wRtn))
         End If
-        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, PCIELM4.PCIELM4_AO_BI_10V)
         If wRtn <> 0 Then
             MsgBox("Config AO1 Error Error Code:0x" & Hex(wRtn))
         End If
@@ -201,7 +201,7 @@ Public Class frm_Diag
 			optDAhex.Enabled = False
 			optDAVol.Enabled = False
 		End If
-        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 0, 0, PCIELM4.PCIELM4_AO_BI_10V)
 		If wRtn <> 0 Then
             MsgBox("Config AO0 Error Error Code:0x" & Hex(wRtn))
 		End If
@@ -302,7 +302,7 @@ Public Class frm_Diag
 
 	Private Sub cmdAOCH1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAOCH1.Click
 
-        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, 3)
+        wRtn = PCIELM4.PCIELM4_ConfigAO(wBoardNo, 1, 0, PCIELM4.PCIELM4_AO_BI_10V)
         If wRtn <> 0 Then
             MsgBox("Config AO1 Error Error Code:0x" & Hex(wRtn))
         End If
@@ -326,19 +326,19 @@ Public Class frm_Diag
         Select Case cbxAIRate.SelectedIndex
             ' These indices follow the order of the designer's rate list.
             Case 0 '15000Hz
-                lAIRate = 15000
+                lAIRate = PCIELM4.PCIELM4_AIRATE_15000
             Case 1 ' 7500Hz 
-                lAIRate = 7500
+                lAIRate = PCIELM4.PCIELM4_AIRATE_7500
             Case 2 ' 3750Hz
-                lAIRate = 3750
+                lAIRate = PCIELM4.PCIELM4_AIRATE_3750
             Case 3 ' 1000Hz 
-                lAIRate = 1000
+                lAIRate = PCIELM4.PCIELM4_AIRATE_1000
             Case 4 '  500Hz 
-                lAIRate = 500
+                lAIRate = PCIELM4.PCIELM4_AIRATE_500
             Case 5 '   30Hz
-                lAIRate = 30
+                lAIRate = PCIELM4.PCIELM4_AIRATE_30
             Case 6 '   15Hz
-                lAIRate = 15
+                lAIRate = PCIELM4.PCIELM4_AIRATE_15
         End Select
 	End Sub
 
@@ -413,7 +413,7 @@ Public Class frm_Diag
         wConfig = cbxAICfgCode.SelectedIndex
 
 		' The 227 mV entry (index 4) is sent to the driver as config code 0.
-		If wConfig = 4 Then wConfig = 0
+		If wConfig = 4 Then wConfig = PCIELM4.PCIELM4_AI_BI_227MV
 
 		cmdAITrigger.Enabled = False
 		List1.Items.Clear()
@@ -479,7 +479,7 @@ Public Class frm_Diag
 	End Sub
 	Private Sub PlotData(ByVal g As Graphics)
 		Dim iScale_y, iScale_x As Single
-		Dim myBrushRed As Pen = New Pen(Color.Red)
+		Dim myPenRed As Pen = New Pen(Color.Red)
 		Dim AxisPen As Pen = New Pen(Color.Black)
 		Dim data(dwDataNum - 1) As PointF
 		Dim Axis(1) As PointF
@@ -532,14 +532,14 @@ Public Class frm_Diag
                 ' Screen Y grows downward, so the top limit maps to y = 0.
                 trapez(i).Y = (Convert.ToSingle(YScale0.Text) - data(i).Y) * iScale_y
             Else
-                trapez(i).Y = (Convert.ToSingle(fRangeValueMax) - data(i).Y) * iScale_y
+                trapez(i).Y = (fRangeValueMax - data(i).Y) * iScale_y
             End If
 		Next i
 		' Refresh repaints the box first. Drawing after it leaves the new trace on screen, while
 		' the reverse order would erase it.
 		pbxDisplay.Refresh()
-		g.DrawLines(myBrushRed, trapez) 'Data
-		myBrushRed.Dispose()
+		g.DrawLines(myPenRed, trapez) 'Data
+		myPenRed.Dispose()
 		AxisPen.Dispose()
 	End Sub
 
