@@ -16,8 +16,8 @@ namespace DIO
 
 	public class frm_Diag : System.Windows.Forms.Form
 	{
-        private PCIELM4_Ns.PCIELM4_DLL.PCIELM4_CARD_INFO[] sCardInfo = new PCIELM4_Ns.PCIELM4_DLL.PCIELM4_CARD_INFO[32];
-		private PCIELM4_Ns.PCIELM4_DLL.PCIELM4_DEVICE_INFO[] sDevInfo = new PCIELM4_Ns.PCIELM4_DLL.PCIELM4_DEVICE_INFO[32];
+        private PCIELM4_Ns.PCIELM4_DLL.PCIELM4_CARD_INFO[] sCardInfo = new PCIELM4_Ns.PCIELM4_DLL.PCIELM4_CARD_INFO[PCIELM4_Ns.PCIELM4_DLL.MAX_BOARD_NUMBER];
+		private PCIELM4_Ns.PCIELM4_DLL.PCIELM4_DEVICE_INFO[] sDevInfo = new PCIELM4_Ns.PCIELM4_DLL.PCIELM4_DEVICE_INFO[PCIELM4_Ns.PCIELM4_DLL.MAX_BOARD_NUMBER];
 				
 		ushort wTotalBoards;
 		ushort wRtn;
@@ -1132,7 +1132,7 @@ namespace DIO
 			this.Controls.Add(this.cmdExit);
 			this.Name = "frm_Diag";
 			this.Text = "UniDAQ Digital I/O By Card ID With Same Card Demo";
-			this.Load += new System.EventHandler(this.Form1_Load);
+			this.Load += new System.EventHandler(this.frm_Diag_Load);
 			this.frmAI.ResumeLayout(false);
 			this.frmAI.PerformLayout();
 			this.frmADType.ResumeLayout(false);
@@ -1174,7 +1174,7 @@ namespace DIO
 
 		#endregion
 		
-		private void Form1_Load(object sender, System.EventArgs e)
+		private void frm_Diag_Load(object sender, System.EventArgs e)
 		{
 			
 			byte[] sBuf=new byte[20];	// Store Card name temporary
@@ -1197,7 +1197,7 @@ namespace DIO
 				{
 					MessageBox.Show("Get Card Information Err");
 				}
-				cbxBoardNo.Items.Add(Convert.ToSingle(i)+" "+System.Text.Encoding.ASCII.GetString(sBuf));
+				cbxBoardNo.Items.Add(i+" "+System.Text.Encoding.ASCII.GetString(sBuf));
 			}
 
 
@@ -1230,8 +1230,7 @@ namespace DIO
 			{
 				if (((CheckBox)mpbo[i]).Checked ) 
 				{	
-					uint j=1;
-					lPortValue=lPortValue |(j<<(i-1));
+					lPortValue=lPortValue |(1u<<(i-1));
 				}
 			}	
 			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_WriteDO(wBoardNo,lPortValue);
@@ -1263,12 +1262,12 @@ namespace DIO
 				cbxAICfgCode.SelectedIndex=1;
 			}
 
-            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3);
+            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 0, 0, PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AO_BI_10V);
 			if (wRtn!= (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
 				MessageBox.Show("Config AO0 Error Error Code:"+Convert.ToString(wRtn));
 			}
-			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo,1,0,3);
+			wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo,1,0,PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AO_BI_10V);
 			if (wRtn!= (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
 				MessageBox.Show("Config AO1 Error Error Code:"+Convert.ToString(wRtn));
@@ -1389,7 +1388,7 @@ namespace DIO
 					optDAhex.Enabled =false;
 				}
 
-            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 0, 0, 3);
+            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 0, 0, PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AO_BI_10V);
 			
             if (wRtn != (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
@@ -1431,7 +1430,7 @@ namespace DIO
 					}
 					for (j=0;j<=ndatacount-1;j++)
 					{
-						fAnalOutVol[j]=(float)((nStartData/65535.0 *(fRangeMax-fRangeMin) + fRangeMin)*Math.Sin(6.28318/(double)ndatacount*j ));
+						fAnalOutVol[j]=(float)((nStartData/65535.0 *(fRangeMax-fRangeMin) + fRangeMin)*Math.Sin(6.28318/ndatacount*j ));
 						lAnalOut[j]=Convert.ToUInt32((fAnalOutVol[j]-fRangeMin)/(fRangeMax-fRangeMin)*65535f);
 						List1.Items.Add(Convert.ToString(j)+" "+ Convert.ToString(lAnalOut[j],16));
 					}
@@ -1444,7 +1443,7 @@ namespace DIO
 				{
 					for (j=0;j<=ndatacount-1;j++)
 					{
-						fAnalOutVol[j]=(float)(Convert.ToSingle(tbxAOCH0Val.Text)*Math.Sin(6.28318/(double)ndatacount*j ));
+						fAnalOutVol[j]=(float)(Convert.ToSingle(tbxAOCH0Val.Text)*Math.Sin(6.28318/ndatacount*j ));
 						List1.Items.Add(Convert.ToString(j) +" " + Convert.ToString(fAnalOutVol[j]));
 					}
 					wRtn=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_StartAOVoltageALL(wBoardNo, Convert.ToSingle(tbxAOfreq.Text)*ndatacount,ndatacount,0,fAnalOutVol,fAnalOutVol);
@@ -1488,7 +1487,7 @@ namespace DIO
 		private void cmdAOCH1_Click(object sender, System.EventArgs e)
 		{
 
-            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 1, 0, 3);
+            wRtn = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_ConfigAO(wBoardNo, 1, 0, PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AO_BI_10V);
 			if (wRtn != (ushort)PCIELM4_Ns.PCIELM4_DLL.ERROR_CODE.NoError)
 			{
 				MessageBox.Show("Config AO1 Error Error Code:"+Convert.ToString(wRtn));
@@ -1567,25 +1566,25 @@ namespace DIO
 			{
 
 				case 0:
-					lAIRate=15000/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_15000;
 					break;
 				case 1:
-					lAIRate=7500/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_7500;
 					break;
 				case 2:
-					lAIRate=3750/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_3750;
 					break;
 				case 3:
-					lAIRate=1000/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_1000;
 					break;
 				case 4:
-					lAIRate=500;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_500;
 					break;
 				case 5:
-					lAIRate=30/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_30;
 					break;
 				case 6:
-					lAIRate=15/1;
+					lAIRate=PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AIRATE_15;
 					break;
 			}
 			
@@ -1681,7 +1680,7 @@ namespace DIO
 
 			if (wConfig == 4) 
 			{
-				wConfig = 0;
+				wConfig = PCIELM4_Ns.PCIELM4_DLL.PCIELM4_AI_BI_227MV;
 			}
 
 			cmdAITrigger.Enabled =false;
@@ -1698,11 +1697,11 @@ namespace DIO
 
 					if ((lBuf[i]>=0)&&(lBuf[i]<0x800000))
 					{
-						fBuf[i] = (double)((float)(fRangeMax-fRangeMin)/2.0)*(double)((double)lBuf[i]/(double)(8388607));
+						fBuf[i] = (fRangeMax-fRangeMin)/2.0*((double)lBuf[i]/8388607);
 					}
 					else
 					{
-						fBuf[i] = (double)((float)(fRangeMax-fRangeMin)/2.0)*((double)(lBuf[i]-(double)(16777216))/(double)(8388607));
+						fBuf[i] = (fRangeMax-fRangeMin)/2.0*(((double)lBuf[i]-16777216)/8388607);
 					}
 
 					if (cbxAICh.SelectedIndex < 4)  // load cell
@@ -1770,7 +1769,7 @@ namespace DIO
 
 		void PlotData(Graphics g)
 		{
-			Pen blkpen = new Pen(Color.Red);
+			Pen redPen = new Pen(Color.Red);
 			PointF[] tPoint=new PointF[dwDataNum];
 			PointF[] gPoint=new PointF[dwDataNum];
 
@@ -1837,8 +1836,8 @@ namespace DIO
 			}
 		
 			pbxDisplay.Refresh();
-			g.DrawLines(blkpen,gPoint);
-			blkpen.Dispose();
+			g.DrawLines(redPen,gPoint);
+			redPen.Dispose();
 		}
 
     
