@@ -33,7 +33,7 @@ namespace controlArray
 			foreach (Control ctl in frm.Controls)
 			{
 				
-				pos =  Convert.ToInt16(ctl.Name.ToLower().IndexOf((controlName.ToLower() + separator.ToLower())));
+				pos = ctl.Name.ToLower().IndexOf(controlName.ToLower() + separator.ToLower());
 				
 				if (pos == 0)
 				{
